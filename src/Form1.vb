@@ -1,0 +1,351 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Text
+Imports System.Xml
+Imports System.Xml.XPath
+Imports Microsoft.VisualBasic.FileIO
+
+
+Public Class Form1
+    Public srcPath As String
+    Public desPath As String
+    Public lnkPath As String
+
+    ''' <summary>
+    ''' Clears the read-only flag on every file under Dir, recursing into each subfolder, so that a
+    ''' later recursive delete of the tree does not fail on a read-only file.
+    ''' </summary>
+    Private Sub ProcessTree(ByVal Dir As String)
+
+        ' Get a list of files and directories in the passed directory.
+        Dim diTop As New DirectoryInfo(Dir)
+        Dim diFiles() As FileInfo = diTop.GetFiles("*.*")
+        Dim diDirs() As DirectoryInfo = diTop.GetDirectories("*.*")
+
+        ' Remove the readonly attribute of all files.
+        Dim fi As FileInfo
+        For Each fi In diFiles
+            If (fi.Attributes And FileAttributes.ReadOnly) <> 0 Then
+                fi.Attributes = fi.Attributes And Not FileAttributes.ReadOnly
+            End If
+
+        Next fi
+
+        ' Call ProcessTree for each subdirectory.
+        Dim di As DirectoryInfo
+        For Each di In diDirs
+            ProcessTree(di.FullName)
+        Next di
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub FolderBrowserDialog1_HelpRequest(sender As Object, e As EventArgs) Handles FolderBrowserDialog1.HelpRequest
+
+    End Sub
+
+    Private Sub FolderBrowserDialog2_HelpRequest(sender As Object, e As EventArgs) Handles FolderBrowserDialog2.HelpRequest
+
+    End Sub
+
+    Private Sub btnSource_Click(sender As Object, e As EventArgs) Handles btnSource.Click
+        FolderBrowserDialog1.ShowDialog()
+        srcBox.Text = FolderBrowserDialog1.SelectedPath.ToString()
+        srcPath = srcBox.Text.Clone()
+    End Sub
+
+    Private Sub btnDes_Click(sender As Object, e As EventArgs) Handles btnDes.Click
+        FolderBrowserDialog2.ShowDialog()
+        desBox.Text = FolderBrowserDialog2.SelectedPath.ToString()
+        desPath = desBox.Text.Clone()
+    End Sub
+
+    Private Sub btnLink_Click(sender As Object, e As EventArgs) Handles btnLink.Click
+        OpenFileDialog1.Filter = "Linker Command Files (*.lcf)|*.lcf"
+        OpenFileDialog1.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' Raised only when the user accepts a file. The stream is opened just to check that the file
+    ''' can be read, and is closed at once.
+    ''' </summary>
+    Private Sub OpenFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
+        Dim myStream As Stream
+
+        myStream = OpenFileDialog1.OpenFile()
+
+        If myStream Is Nothing Then
+            MsgBox("You did not select a file!")
+        Else
+            linkerBox.Text = OpenFileDialog1.FileName.ToString()
+            lnkPath = linkerBox.Text.Clone()
+            myStream.Close()
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+
+    Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
+        Dim bd As Boolean = True
+
+        Dim cProject As String
+        Dim messg As String
+
+
+        Dim XPath_LinkFile As String = "com.freescale.ppc.toolchain.linker.base.input.lcf_file"
+        Dim XPath_LinkEntry As String = "com.freescale.ppc.toolchain.linker.base.input.lfile"
+        Dim XPath_LinkFlags As String = "com.freescale.ppc.toolchain.linker.base.input.entrypoint"
+        Dim XPath_2ndSrc As String = "com.freescale.ppc.toolchain.assembler.base.general.otherflags"
+        Dim XPath_RmvRAppId As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
+        Dim XPath_RmvMV As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
+
+        Dim startUpFun As String = "__start"
+
+        ' The copies and deletes below run before this file's existence is checked, so a folder
+        ' without .cproject still has its sources replaced.
+        cProject = desPath + "\.cproject"
+        Dim XPath_Enter As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
+
+        Dim fldForLinker As String
+        Dim resSrc As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
+        Dim AlterSrc As String = "${ProjDirPath}/Project_Headers"
+        Dim path2, name2, appHeaderFol, appHeadersVal As String
+        Dim fol2rmpath As String = "Project_Settings\Startup_Code"
+        name2 = "Project_Headers"
+        appHeaderFol = "${ProjDirPath}/Sources/"
+
+        appHeadersVal = "&quot;${ProjDirPath}/Project_Headers&quot;"
+
+        fldForLinker = desPath + "\Sources"
+
+        Dim RAppID_Fols_Str As String = desPath + "\Project_Headers"
+
+        Dim fol2rm_Abs As String = desPath + "\" + fol2rmpath
+
+        Dim lnkAbsPStr As String = desPath + "\Project_Settings\Linker_Files\"
+
+
+        Dim MsgTtl As String = "CodeWarrior Project Maker 0.1"
+
+        Dim checkSt As Boolean
+
+        Dim lnkFnStr As String
+
+        checkSt = False
+
+        lnkFnStr = Path.GetFileName(lnkPath)
+
+        ' Each check ANDs into checkSt and shows its own error, so all three paths are reported
+        ' before the summary message.
+        If (My.Computer.FileSystem.DirectoryExists(srcPath) = False) Then
+            checkSt = False
+            messg = "Source: " & srcPath & " does not exist!"
+            MessageBox.Show(messg, MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            checkSt = True
+        End If
+
+        If (My.Computer.FileSystem.DirectoryExists(desPath) = False) Then
+            checkSt = False
+            messg = "Destination: " & desPath & " does not exist!"
+            MessageBox.Show(messg, MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            checkSt = checkSt And bd
+        End If
+
+        If (My.Computer.FileSystem.FileExists(lnkPath) = False) Then
+            checkSt = False
+            messg = "LCF file: " & lnkPath & " does not exist!"
+            MessageBox.Show(messg, MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            checkSt = checkSt And bd
+        End If
+
+
+        If (checkSt = False) Then
+            MessageBox.Show("You have to specify all of three source paths correctly for processing!", MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
+        'Delete Sources folder if exists, otherwise deleting a copy of SDK source question may be issued in future.
+        If (My.Computer.FileSystem.DirectoryExists(fldForLinker) = True) Then
+
+            ' Read-only files are cleared first so that the delete below can remove copies of
+            ' read-only sources.
+            ProcessTree(fldForLinker)
+            My.Computer.FileSystem.DeleteDirectory(fldForLinker, DeleteDirectoryOption.DeleteAllContents)
+
+        End If
+
+        My.Computer.FileSystem.CreateDirectory(fldForLinker)
+
+        My.Computer.FileSystem.CopyDirectory(srcPath, fldForLinker, True)
+
+
+        '========================= delete files which cannot be used by codewarrior
+        ' there may be only one lcf file but issue for loop to avoid de-referencing 
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(
+            fldForLinker, _
+            Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.lcf")
+
+            ' Copied .lcf files are removed so that the only linker file in the project is the one
+            ' installed under Project_Settings\Linker_Files.
+            My.Computer.FileSystem.DeleteFile(foundFile)
+        Next
+
+
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(
+            fldForLinker, _
+            Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.bat")
+            My.Computer.FileSystem.DeleteFile(foundFile)
+        Next
+
+
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(
+            fldForLinker, _
+            Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "makefile")
+            My.Computer.FileSystem.DeleteFile(foundFile)
+        Next
+
+        ' remove unnecessary folders
+
+        If (My.Computer.FileSystem.DirectoryExists(RAppID_Fols_Str) = True) Then
+            ' Project_Headers is deleted, and the include option below is pointed at Sources and
+            ' its subfolders instead.
+            My.Computer.FileSystem.DeleteDirectory(RAppID_Fols_Str, DeleteDirectoryOption.DeleteAllContents)
+        End If
+
+        If (My.Computer.FileSystem.DirectoryExists(fol2rm_Abs) = True) Then
+            My.Computer.FileSystem.DeleteDirectory(fol2rm_Abs, DeleteDirectoryOption.DeleteAllContents)
+        End If
+
+        If (My.Computer.FileSystem.DirectoryExists(lnkAbsPStr) = True) Then
+            ' The linker folder is emptied and recreated so it holds only the chosen file.
+            My.Computer.FileSystem.DeleteDirectory(lnkAbsPStr, DeleteDirectoryOption.DeleteAllContents)
+
+        End If
+
+        My.Computer.FileSystem.CreateDirectory(lnkAbsPStr)
+
+        ' The copied file name must match lnkFnStr as used at the linker-file option. For example,
+        ' C:\x\app.lcf becomes "${ProjDirPath}/Project_Settings/Linker_Files/app.lcf".
+        My.Computer.FileSystem.CopyFile(lnkPath, lnkAbsPStr + lnkFnStr)
+
+        If (My.Computer.FileSystem.FileExists(cProject) = True) Then
+            Dim xd As New XmlDocument
+            xd.Load(cProject)
+
+
+            Dim xnList As XmlNodeList = xd.SelectNodes(XPath_Enter)
+
+            For Each currNode As XmlNode In xnList
+
+                Dim superClsAtt As String
+
+                ' Every matched option is read as if it has a superClass attribute.
+                superClsAtt = currNode.Attributes("superClass").Value
+
+
+                ' XPath_LinkFlags holds the entry-point option id, so this sets the entry point to
+                ' __start.
+                If superClsAtt = XPath_LinkFlags Then
+                    currNode.Attributes("value").Value = startUpFun
+                End If
+
+                If superClsAtt = XPath_LinkEntry Then
+
+                    ' The option matched by XPath_LinkEntry is removed from the project entirely.
+                    currNode.ParentNode.RemoveChild(currNode)
+                End If
+
+                If superClsAtt = XPath_LinkFile Then
+                    currNode.Attributes("value").Value = resSrc + lnkFnStr
+                End If
+
+                If (superClsAtt = XPath_RmvRAppId) Then
+
+                    Dim temp As String
+                    Dim tmpStrBd As New StringBuilder
+
+                    ' Include entries are stored wrapped in double quotes, for example
+                    ' "${ProjDirPath}/Sources/" with the quotes included.
+                    tmpStrBd.Append("""")
+                    tmpStrBd.Append(appHeaderFol)
+                    tmpStrBd.Append("""")
+
+                    temp = tmpStrBd.ToString
+
+                    ' The first existing include entry is overwritten with the Sources root.
+                    currNode.FirstChild.Attributes("value").Value = temp
+
+                    Dim crElm As XmlElement
+                    Dim crAtr As String
+
+
+                    ' Subfolder entries are added only while the option has just that single
+                    ' entry. A project already processed has more than one entry, so rerunning
+                    ' does not add duplicates.
+                    If (currNode.ChildNodes.Count = 1) Then
+                        For Each foundFile As String In My.Computer.FileSystem.GetDirectories(
+            fldForLinker, _
+            Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+                            ' Only the last path segment is kept, even for nested folders. For
+                            ' example, Sources\a\b yields "${ProjDirPath}/Sources/b".
+                            path2 = appHeaderFol + Path.GetFileName(foundFile)
+                            crElm = xd.CreateElement("listOptionValue")
+                            crElm.SetAttribute("builtIn", "false")
+
+                            tmpStrBd.Clear()
+                            tmpStrBd.Append("""")
+                            tmpStrBd.Append(path2)
+                            tmpStrBd.Append("""")
+
+                            crAtr = tmpStrBd.ToString
+
+
+                            crElm.SetAttribute("value", crAtr)
+                            currNode.AppendChild(crElm)
+                        Next
+
+
+                    End If
+                End If
+
+            Next
+
+            ' The whole document is written back, replacing the original .cproject.
+            xd.Save(cProject)
+
+            MessageBox.Show("CodeWarrior Project Maker Completed!", MsgTtl)
+        Else
+            MessageBox.Show("No valid project file in specified CodeWarrior 10.x project folder!", MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+
+    End Sub
+
+    
+    Private Sub srcBox_TextChanged(sender As Object, e As EventArgs) Handles srcBox.TextChanged
+        ' Keeps the field in step with typed text, so a path entered by hand is used just like one
+        ' chosen in the dialog.
+        srcPath = srcBox.Text
+    End Sub
+
+    Private Sub desBox_TextChanged(sender As Object, e As EventArgs) Handles desBox.TextChanged
+        desPath = desBox.Text
+    End Sub
+
+    Private Sub linkerBox_TextChanged(sender As Object, e As EventArgs) Handles linkerBox.TextChanged
+        lnkPath = linkerBox.Text
+    End Sub
+
+    Private Sub GroupBox1_Enter(sender As Object, e As EventArgs) Handles GroupBox1.Enter
+
+    End Sub
+End Class
