@@ -28,9 +28,15 @@ Public Class Dialog1
         ' Description and pattern are split by a bar; the semicolon lets one entry match both .lcf
         ' and .dld.
         OpenFileDialog1.Filter = "Linker Command Files (*.lcf;*.dld)|*.lcf;*.dld"
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            TextBox1.Text = OpenFileDialog1.FileName
+        End If
     End Sub
 
     Private Sub btnFlashLcf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFlashLcf.Click
         OpenFileDialog2.Filter = "Linker Command Files (*.lcf;*.dld)|*.lcf;*.dld"
+        If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            TextBox2.Text = OpenFileDialog2.FileName
+        End If
     End Sub
 End Class
