@@ -4,11 +4,11 @@ Public Class StartTests
     Public Sub StartOpensMainFormWithItsIcon()
         Dim main As pjmaker.Form1 = Nothing
         ' The program's own start: My.Application makes the main form and runs it until it closes.
-        Dim shown = Ui.Answer(Nothing, Sub() Global.pjmaker.My.MyProject.Application.Run(New String() {}),
-                              Sub(form)
-                                  main = form
-                                  form.Close()
-                              End Sub)
+        Ui.Answer(Nothing, Sub() Global.pjmaker.My.MyProject.Application.Run(New String() {}),
+                  Sub(form)
+                      main = form
+                      form.Close()
+                  End Sub)
         Assert.IsType(Of pjmaker.Form1)(main)
         Assert.Equal(16, main.Icon.Width)
     End Sub

@@ -5,7 +5,7 @@
 Friend Module Ui
 
     ''' <summary>
-    ''' Runs action; each form other than main that it shows is handed to answer (closed when answer
+    ''' Runs action; each form other than main that it shows is handed to answerForm (closed when answerForm
     ''' is Nothing). Returns the message of each form shown, its title where it has no message.
     ''' </summary>
     Function Answer(main As Form, action As Action, Optional answerForm As Action(Of Form) = Nothing) As List(Of String)
