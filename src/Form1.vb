@@ -107,8 +107,8 @@ Public Class Form1
 
         Dim startUpFun As String = "__start"
 
-        ' The copies and deletes below run before this file's existence is checked, so a folder
-        ' without .cproject still has its sources replaced.
+        ' The copies and deletes below run only once this file is found, so a folder without
+        ' .cproject is left unchanged.
         cProject = desPath + "\.cproject"
         Dim XPath_Enter As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
 
@@ -173,6 +173,14 @@ Public Class Form1
             Exit Sub
         End If
 
+        If (My.Computer.FileSystem.FileExists(cProject) = False) Then
+            MessageBox.Show("No valid project file in specified CodeWarrior 10.x project folder!", MsgTtl, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
+        ' The linker file is read before any folder is deleted, as it may lie in one of them.
+        Dim lnkBytes As Byte() = My.Computer.FileSystem.ReadAllBytes(lnkPath)
+
         'Delete Sources folder if exists, otherwise deleting a copy of SDK source question may be issued in future.
         If (My.Computer.FileSystem.DirectoryExists(fldForLinker) = True) Then
 
@@ -235,7 +243,7 @@ Public Class Form1
 
         ' The copied file name must match lnkFnStr as used at the linker-file option. For example,
         ' C:\x\app.lcf becomes "${ProjDirPath}/Project_Settings/Linker_Files/app.lcf".
-        My.Computer.FileSystem.CopyFile(lnkPath, lnkAbsPStr + lnkFnStr)
+        My.Computer.FileSystem.WriteAllBytes(lnkAbsPStr + lnkFnStr, lnkBytes, False)
 
         If (My.Computer.FileSystem.FileExists(cProject) = True) Then
             Dim xd As New XmlDocument
@@ -295,9 +303,9 @@ Public Class Form1
                         For Each foundFile As String In My.Computer.FileSystem.GetDirectories(
             fldForLinker, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-                            ' Only the last path segment is kept, even for nested folders. For
-                            ' example, Sources\a\b yields "${ProjDirPath}/Sources/b".
-                            path2 = appHeaderFol + Path.GetFileName(foundFile)
+                            ' The path below Sources is kept, with forward slashes. For example,
+                            ' Sources\a\b yields "${ProjDirPath}/Sources/a/b".
+                            path2 = appHeaderFol + foundFile.Substring(Path.GetFullPath(fldForLinker).Length + 1).Replace("\", "/")
                             crElm = xd.CreateElement("listOptionValue")
                             crElm.SetAttribute("builtIn", "false")
 

@@ -67,17 +67,19 @@ Public Class Form1Tests
             Assert.Equal("kept", project.SelectSingleNode("//option[@superClass='other']/@value").Value)
             Dim entries = Includes()
             Assert.Equal("""${ProjDirPath}/Sources/""", entries(0))
-            Assert.Equal({"""${ProjDirPath}/Sources/a""", """${ProjDirPath}/Sources/b"""}, entries.Skip(1).OrderBy(Function(entry) entry))
+            Assert.Equal({"""${ProjDirPath}/Sources/a""", """${ProjDirPath}/Sources/a/b"""}, entries.Skip(1).OrderBy(Function(entry) entry))
         End Using
     End Sub
 
     <Fact>
-    Public Sub SecondOkAddsNoIncludeTwice()
+    Public Sub SecondOkWithInstalledLinkerFileAddsNoIncludeTwice()
         Using form = MakeForm()
             Ui.Answer(form, AddressOf form.btnOk.PerformClick)
             Dim first = Includes()
+            form.linkerBox.Text = Path.Combine(root, "prj/Project_Settings/Linker_Files/app.lcf")
             Ui.Answer(form, AddressOf form.btnOk.PerformClick)
             Assert.Equal(first, Includes())
+            Assert.Equal("app.lcf", IO.File.ReadAllText(form.linkerBox.Text))
         End Using
     End Sub
 
@@ -103,12 +105,13 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub ProjectWithoutCprojectGetsSourcesAndError()
+    Public Sub ProjectWithoutCprojectShowsErrorAndChangesNothing()
         Using form = MakeForm(withCproject:=False)
+            Dim before = Files(root)
             Dim shown = Ui.Answer(form, AddressOf form.btnOk.PerformClick)
 
             Assert.StartsWith("No valid project file", Assert.Single(shown))
-            Assert.Equal({"/a/a.c", "/a/b/b.h", "/main.c"}, Files(Path.Combine(root, "prj/Sources")))
+            Assert.Equal(before, Files(root))
         End Using
     End Sub
 
