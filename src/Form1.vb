@@ -52,14 +52,14 @@ Public Class Form1
 
     Private Sub btnSource_Click(sender As Object, e As EventArgs) Handles btnSource.Click
         FolderBrowserDialog1.ShowDialog()
-        srcBox.Text = FolderBrowserDialog1.SelectedPath.ToString()
-        srcPath = srcBox.Text.Clone()
+        srcBox.Text = FolderBrowserDialog1.SelectedPath
+        srcPath = srcBox.Text
     End Sub
 
     Private Sub btnDes_Click(sender As Object, e As EventArgs) Handles btnDes.Click
         FolderBrowserDialog2.ShowDialog()
-        desBox.Text = FolderBrowserDialog2.SelectedPath.ToString()
-        desPath = desBox.Text.Clone()
+        desBox.Text = FolderBrowserDialog2.SelectedPath
+        desPath = desBox.Text
     End Sub
 
     Private Sub btnLink_Click(sender As Object, e As EventArgs) Handles btnLink.Click
@@ -80,8 +80,8 @@ Public Class Form1
         If myStream Is Nothing Then
             MsgBox("You did not select a file!")
         Else
-            linkerBox.Text = OpenFileDialog1.FileName.ToString()
-            lnkPath = linkerBox.Text.Clone()
+            linkerBox.Text = OpenFileDialog1.FileName
+            lnkPath = linkerBox.Text
             myStream.Close()
         End If
     End Sub
