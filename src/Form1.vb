@@ -101,9 +101,7 @@ Public Class Form1
         Dim XPath_LinkFile As String = "com.freescale.ppc.toolchain.linker.base.input.lcf_file"
         Dim XPath_LinkEntry As String = "com.freescale.ppc.toolchain.linker.base.input.lfile"
         Dim XPath_LinkFlags As String = "com.freescale.ppc.toolchain.linker.base.input.entrypoint"
-        Dim XPath_2ndSrc As String = "com.freescale.ppc.toolchain.assembler.base.general.otherflags"
         Dim XPath_RmvRAppId As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
-        Dim XPath_RmvMV As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
 
         Dim startUpFun As String = "__start"
 
@@ -114,13 +112,9 @@ Public Class Form1
 
         Dim fldForLinker As String
         Dim resSrc As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
-        Dim AlterSrc As String = "${ProjDirPath}/Project_Headers"
-        Dim path2, name2, appHeaderFol, appHeadersVal As String
+        Dim path2, appHeaderFol As String
         Dim fol2rmpath As String = "Project_Settings\Startup_Code"
-        name2 = "Project_Headers"
         appHeaderFol = "${ProjDirPath}/Sources/"
-
-        appHeadersVal = "&quot;${ProjDirPath}/Project_Headers&quot;"
 
         fldForLinker = desPath + "\Sources"
 
@@ -278,7 +272,6 @@ Public Class Form1
 
                 If (superClsAtt = XPath_RmvRAppId) Then
 
-                    Dim temp As String
                     Dim tmpStrBd As New StringBuilder
 
                     ' Include entries are stored wrapped in double quotes, for example
@@ -287,13 +280,10 @@ Public Class Form1
                     tmpStrBd.Append(appHeaderFol)
                     tmpStrBd.Append("""")
 
-                    temp = tmpStrBd.ToString
-
                     ' The first existing include entry is overwritten with the Sources root.
-                    currNode.FirstChild.Attributes("value").Value = temp
+                    currNode.FirstChild.Attributes("value").Value = tmpStrBd.ToString
 
                     Dim crElm As XmlElement
-                    Dim crAtr As String
 
 
                     ' Subfolder entries are added only while the option has just that single
@@ -314,10 +304,7 @@ Public Class Form1
                             tmpStrBd.Append(path2)
                             tmpStrBd.Append("""")
 
-                            crAtr = tmpStrBd.ToString
-
-
-                            crElm.SetAttribute("value", crAtr)
+                            crElm.SetAttribute("value", tmpStrBd.ToString)
                             currNode.AppendChild(crElm)
                         Next
 
