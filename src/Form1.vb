@@ -99,16 +99,16 @@ Public Class Form1
 
 
         Dim XPath_LinkFile As String = "com.freescale.ppc.toolchain.linker.base.input.lcf_file"
-        Dim XPath_LinkEntry As String = "com.freescale.ppc.toolchain.linker.base.input.lfile"
-        Dim XPath_LinkFlags As String = "com.freescale.ppc.toolchain.linker.base.input.entrypoint"
-        Dim XPath_RmvRAppId As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
+        Dim XPath_LinkInput As String = "com.freescale.ppc.toolchain.linker.base.input.lfile"
+        Dim XPath_EntryPoint As String = "com.freescale.ppc.toolchain.linker.base.input.entrypoint"
+        Dim XPath_Include As String = "com.freescale.ppc.toolchain.compiler.base.input.include"
 
         Dim startUpFun As String = "__start"
 
         ' The copies and deletes below run only once this file is found, so a folder without
         ' .cproject is left unchanged.
         cProject = desPath + "\.cproject"
-        Dim XPath_Enter As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
+        Dim XPath_Option As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
 
         Dim fldForLinker As String
         Dim resSrc As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
@@ -244,7 +244,7 @@ Public Class Form1
             xd.Load(cProject)
 
 
-            Dim xnList As XmlNodeList = xd.SelectNodes(XPath_Enter)
+            Dim xnList As XmlNodeList = xd.SelectNodes(XPath_Option)
 
             For Each currNode As XmlNode In xnList
 
@@ -254,15 +254,13 @@ Public Class Form1
                 superClsAtt = currNode.Attributes("superClass").Value
 
 
-                ' XPath_LinkFlags holds the entry-point option id, so this sets the entry point to
-                ' __start.
-                If superClsAtt = XPath_LinkFlags Then
+                If superClsAtt = XPath_EntryPoint Then
                     currNode.Attributes("value").Value = startUpFun
                 End If
 
-                If superClsAtt = XPath_LinkEntry Then
+                If superClsAtt = XPath_LinkInput Then
 
-                    ' The option matched by XPath_LinkEntry is removed from the project entirely.
+                    ' The option matched by XPath_LinkInput is removed from the project entirely.
                     currNode.ParentNode.RemoveChild(currNode)
                 End If
 
@@ -270,7 +268,7 @@ Public Class Form1
                     currNode.Attributes("value").Value = resSrc + lnkFnStr
                 End If
 
-                If (superClsAtt = XPath_RmvRAppId) Then
+                If (superClsAtt = XPath_Include) Then
 
                     Dim tmpStrBd As New StringBuilder
 
