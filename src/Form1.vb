@@ -110,13 +110,13 @@ Public Class Form1
         cProject = desPath + "\.cproject"
         Dim XPath_Option As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
 
-        Dim fldForLinker As String
+        Dim desSourcesPath As String
         Dim resSrc As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
         Dim path2, appHeaderFol As String
         Dim fol2rmpath As String = "Project_Settings\Startup_Code"
         appHeaderFol = "${ProjDirPath}/Sources/"
 
-        fldForLinker = desPath + "\Sources"
+        desSourcesPath = desPath + "\Sources"
 
         Dim RAppID_Fols_Str As String = desPath + "\Project_Headers"
 
@@ -176,24 +176,24 @@ Public Class Form1
         Dim lnkBytes As Byte() = My.Computer.FileSystem.ReadAllBytes(lnkPath)
 
         'Delete Sources folder if exists, otherwise deleting a copy of SDK source question may be issued in future.
-        If (My.Computer.FileSystem.DirectoryExists(fldForLinker) = True) Then
+        If (My.Computer.FileSystem.DirectoryExists(desSourcesPath) = True) Then
 
             ' Read-only files are cleared first so that the delete below can remove copies of
             ' read-only sources.
-            ProcessTree(fldForLinker)
-            My.Computer.FileSystem.DeleteDirectory(fldForLinker, DeleteDirectoryOption.DeleteAllContents)
+            ProcessTree(desSourcesPath)
+            My.Computer.FileSystem.DeleteDirectory(desSourcesPath, DeleteDirectoryOption.DeleteAllContents)
 
         End If
 
-        My.Computer.FileSystem.CreateDirectory(fldForLinker)
+        My.Computer.FileSystem.CreateDirectory(desSourcesPath)
 
-        My.Computer.FileSystem.CopyDirectory(srcPath, fldForLinker, True)
+        My.Computer.FileSystem.CopyDirectory(srcPath, desSourcesPath, True)
 
 
         '========================= delete files which cannot be used by codewarrior
         ' there may be only one lcf file but issue for loop to avoid de-referencing 
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
-            fldForLinker, _
+            desSourcesPath, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.lcf")
 
             ' Copied .lcf files are removed so that the only linker file in the project is the one
@@ -203,14 +203,14 @@ Public Class Form1
 
 
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
-            fldForLinker, _
+            desSourcesPath, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.bat")
             My.Computer.FileSystem.DeleteFile(foundFile)
         Next
 
 
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
-            fldForLinker, _
+            desSourcesPath, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "makefile")
             My.Computer.FileSystem.DeleteFile(foundFile)
         Next
@@ -289,11 +289,11 @@ Public Class Form1
                     ' does not add duplicates.
                     If (currNode.ChildNodes.Count = 1) Then
                         For Each foundFile As String In My.Computer.FileSystem.GetDirectories(
-            fldForLinker, _
+            desSourcesPath, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                             ' The path below Sources is kept, with forward slashes. For example,
                             ' Sources\a\b yields "${ProjDirPath}/Sources/a/b".
-                            path2 = appHeaderFol + foundFile.Substring(Path.GetFullPath(fldForLinker).Length + 1).Replace("\", "/")
+                            path2 = appHeaderFol + foundFile.Substring(Path.GetFullPath(desSourcesPath).Length + 1).Replace("\", "/")
                             crElm = xd.CreateElement("listOptionValue")
                             crElm.SetAttribute("builtIn", "false")
 
