@@ -118,7 +118,7 @@ Public Class Form1
 
         desSourcesPath = desPath + "\Sources"
 
-        Dim RAppID_Fols_Str As String = desPath + "\Project_Headers"
+        Dim desHeadersPath As String = desPath + "\Project_Headers"
 
         Dim fol2rm_Abs As String = desPath + "\" + fol2rmpath
 
@@ -217,10 +217,10 @@ Public Class Form1
 
         ' remove unnecessary folders
 
-        If (My.Computer.FileSystem.DirectoryExists(RAppID_Fols_Str) = True) Then
+        If (My.Computer.FileSystem.DirectoryExists(desHeadersPath) = True) Then
             ' Project_Headers is deleted, and the include option below is pointed at Sources and
             ' its subfolders instead.
-            My.Computer.FileSystem.DeleteDirectory(RAppID_Fols_Str, DeleteDirectoryOption.DeleteAllContents)
+            My.Computer.FileSystem.DeleteDirectory(desHeadersPath, DeleteDirectoryOption.DeleteAllContents)
         End If
 
         If (My.Computer.FileSystem.DirectoryExists(fol2rm_Abs) = True) Then
