@@ -111,8 +111,8 @@ Public Class Form1
         Dim XPath_Option As String = "/cproject/storageModule/cconfiguration/storageModule/configuration/folderInfo/toolChain/tool/option"
 
         Dim desSourcesPath As String
-        Dim resSrc As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
-        Dim path2, appHeaderFol As String
+        Dim linkerFilesFol As String = "${ProjDirPath}/Project_Settings/Linker_Files/"
+        Dim subHeaderFol, appHeaderFol As String
         Dim fol2rmpath As String = "Project_Settings\Startup_Code"
         appHeaderFol = "${ProjDirPath}/Sources/"
 
@@ -265,7 +265,7 @@ Public Class Form1
                 End If
 
                 If superClsAtt = XPath_LinkFile Then
-                    currNode.Attributes("value").Value = resSrc + lnkFnStr
+                    currNode.Attributes("value").Value = linkerFilesFol + lnkFnStr
                 End If
 
                 If (superClsAtt = XPath_Include) Then
@@ -288,18 +288,18 @@ Public Class Form1
                     ' entry. A project already processed has more than one entry, so rerunning
                     ' does not add duplicates.
                     If (currNode.ChildNodes.Count = 1) Then
-                        For Each foundFile As String In My.Computer.FileSystem.GetDirectories(
+                        For Each foundDir As String In My.Computer.FileSystem.GetDirectories(
             desSourcesPath, _
             Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                             ' The path below Sources is kept, with forward slashes. For example,
                             ' Sources\a\b yields "${ProjDirPath}/Sources/a/b".
-                            path2 = appHeaderFol + foundFile.Substring(Path.GetFullPath(desSourcesPath).Length + 1).Replace("\", "/")
+                            subHeaderFol = appHeaderFol + foundDir.Substring(Path.GetFullPath(desSourcesPath).Length + 1).Replace("\", "/")
                             crElm = xd.CreateElement("listOptionValue")
                             crElm.SetAttribute("builtIn", "false")
 
                             tmpStrBd.Clear()
                             tmpStrBd.Append("""")
-                            tmpStrBd.Append(path2)
+                            tmpStrBd.Append(subHeaderFol)
                             tmpStrBd.Append("""")
 
                             crElm.SetAttribute("value", tmpStrBd.ToString)
